@@ -5,4 +5,9 @@ Module Module1
     ''' </summary>
     Public coord_x As Single
     Public coord_y As Single
+
+    Sub Main()
+        Form2.ShowDialog()
+        Console.WriteLine(coord_x & " " & coord_y)
+    End Sub
 End Module
