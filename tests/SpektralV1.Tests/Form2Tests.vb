@@ -1,0 +1,52 @@
+Imports System.Reflection
+Imports Spektral_V1
+
+' Drives Form2 as Module1.Main shows it; the mouse reaches GMapControl1 through its own handlers.
+Public Class Form2Tests
+
+    Private Shared Sub Drag(form As Form2, button As MouseButtons, dx As Integer, dy As Integer)
+        For Each [step] In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
+            Dim at = If([step] = "OnMouseDown", 300, 300 + dx)
+            GetType(Control).GetMethod([step], BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GMapControl1,
+                {New MouseEventArgs(button, 1, at, If([step] = "OnMouseDown", 150, 150 + dy), 0)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub OpeningShowsTheStartingCentreAtZoom5()
+        Using form As New Form2()
+            form.Show()
+            Assert.Equal("39.342873", form.TextBox1.Text)
+            Assert.Equal("34.91276", form.TextBox2.Text)
+            Assert.Equal(5.0, form.GMapControl1.Zoom)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MiddleButtonDragMovesTheCentreAndLeftButtonDoesNot()
+        Using form As New Form2()
+            form.Show()
+            Drag(form, MouseButtons.Middle, -100, 50)
+            Assert.Equal(34.91276 + 100 * 360 / 8192, form.GMapControl1.Position.Lng, 9)
+            Assert.True(form.GMapControl1.Position.Lat > 39.342873)
+            Assert.Equal(CStr(form.GMapControl1.Position.Lat), form.TextBox1.Text)
+            Assert.Equal(CStr(form.GMapControl1.Position.Lng), form.TextBox2.Text)
+            Dim shown = {form.TextBox1.Text, form.TextBox2.Text}
+            Drag(form, MouseButtons.Left, 100, 100)
+            Assert.Equal(shown, {form.TextBox1.Text, form.TextBox2.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AktarHandsTheShownCentreToModule1AndCloses()
+        Using form As New Form2()
+            form.Show()
+            Drag(form, MouseButtons.Middle, 40, -30)
+            Dim shown = {form.TextBox1.Text, form.TextBox2.Text}
+            form.Button1.PerformClick()
+            Assert.False(form.Visible)
+            Assert.Equal(CSng(shown(0)), Module1.coord_x)
+            Assert.Equal(CSng(shown(1)), Module1.coord_y)
+        End Using
+    End Sub
+End Class
