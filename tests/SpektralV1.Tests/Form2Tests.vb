@@ -4,12 +4,15 @@ Imports Spektral_V1
 ' Drives Form2 as Module1.Main shows it; the mouse reaches GMapControl1 through its own handlers.
 Public Class Form2Tests
 
+    Private Shared Sub Mouse(form As Form2, handler As String, button As MouseButtons, x As Integer, y As Integer)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GMapControl1,
+            {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+
     Private Shared Sub Drag(form As Form2, button As MouseButtons, dx As Integer, dy As Integer)
-        For Each [step] In {"OnMouseDown", "OnMouseMove", "OnMouseUp"}
-            Dim at = If([step] = "OnMouseDown", 300, 300 + dx)
-            GetType(Control).GetMethod([step], BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GMapControl1,
-                {New MouseEventArgs(button, 1, at, If([step] = "OnMouseDown", 150, 150 + dy), 0)})
-        Next
+        Mouse(form, "OnMouseDown", button, 300, 150)
+        Mouse(form, "OnMouseMove", button, 300 + dx, 150 + dy)
+        Mouse(form, "OnMouseUp", button, 300 + dx, 150 + dy)
     End Sub
 
     <Fact>
