@@ -52,4 +52,21 @@ Public Class Form2Tests
             Assert.Equal(CSng(shown(1)), Module1.coord_y)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MainShowsThePickerAndPrintsWhatAktarHandsOver()
+        Dim picker = Spektral_V1.My.MyProject.Forms.Form2
+        Dim modal = False
+        AddHandler picker.Shown, Sub()
+                                     modal = picker.Modal
+                                     picker.Button1.PerformClick()
+                                 End Sub
+        Dim standard = Console.Out
+        Dim printed As New IO.StringWriter()
+        Console.SetOut(printed)
+        Module1.Main()
+        Console.SetOut(standard)
+        Assert.True(modal)
+        Assert.Equal("39.34287 34.91276", printed.ToString().Trim())
+    End Sub
 End Class
