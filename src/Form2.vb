@@ -8,7 +8,7 @@ Public Class Form2
 
 
     ''' <summary>
-    ''' If the map was never dragged, this copies the starting centre set at load.
+    ''' If the map was never moved, this copies the starting centre set at load.
     ''' </summary>
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' Single keeps only about seven significant digits of the Double.
@@ -33,7 +33,7 @@ Public Class Form2
         TextBox2.Text = y
     End Sub
 
-    Private Sub GMapControl1_OnMapDrag() Handles GMapControl1.OnMapDrag
+    Private Sub GMapControl1_OnMapDrag() Handles GMapControl1.OnMapDrag, GMapControl1.OnPositionChanged
         x = GMapControl1.Position.Lat
         y = GMapControl1.Position.Lng
         TextBox1.Text = x

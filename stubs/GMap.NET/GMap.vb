@@ -47,6 +47,7 @@ Namespace GMap.NET.WindowsForms
         Inherits UserControl
 
         Public Event OnMapDrag()
+        Public Event OnPositionChanged(point As PointLatLng)
 
         Public Property Bearing As Single
         Public Property CanDragMap As Boolean
@@ -63,16 +64,27 @@ Namespace GMap.NET.WindowsForms
         Public Property MouseWheelZoomType As MouseWheelZoomType
         Public Property NegativeMode As Boolean
         Public Property PolygonsEnabled As Boolean
-        Public Property Position As PointLatLng
         Public Property RetryLoadTile As Integer
         Public Property RoutesEnabled As Boolean
         Public Property ScaleMode As ScaleModes
         Public Property SelectedAreaFillColor As Color
         Public Property ShowTileGridLines As Boolean
 
+        Private _position As PointLatLng
         Private _zoom As Double
         Private dragging As Boolean
         Private dragFrom As Point
+
+        ' Every change of the centre, by drag, wheel or code, raises OnPositionChanged.
+        Public Property Position As PointLatLng
+            Get
+                Return _position
+            End Get
+            Set(value As PointLatLng)
+                _position = value
+                RaiseEvent OnPositionChanged(value)
+            End Set
+        End Property
 
         ' A level outside MinZoom..MaxZoom does not take.
         Public Property Zoom As Double

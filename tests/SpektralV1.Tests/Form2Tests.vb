@@ -4,9 +4,9 @@ Imports Spektral_V1
 ' Drives Form2 as Module1.Main shows it; the mouse reaches GMapControl1 through its own handlers.
 Public Class Form2Tests
 
-    Private Shared Sub Mouse(form As Form2, handler As String, button As MouseButtons, x As Integer, y As Integer)
+    Private Shared Sub Mouse(form As Form2, handler As String, button As MouseButtons, x As Integer, y As Integer, Optional delta As Integer = 0)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GMapControl1,
-            {New MouseEventArgs(button, 1, x, y, 0)})
+            {New MouseEventArgs(button, 1, x, y, delta)})
     End Sub
 
     Private Shared Sub Drag(form As Form2, button As MouseButtons, dx As Integer, dy As Integer)
@@ -50,6 +50,20 @@ Public Class Form2Tests
             Assert.False(form.Visible)
             Assert.Equal(CSng(shown(0)), Module1.coord_x)
             Assert.Equal(CSng(shown(1)), Module1.coord_y)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AktarAfterAWheelZoomHandsTheNewCentre()
+        Using form As New Form2()
+            form.Show()
+            Mouse(form, "OnMouseWheel", MouseButtons.None, 500, 100, 120)
+            Dim centre = form.GMapControl1.Position
+            Assert.NotEqual(34.91276, centre.Lng)
+            Assert.Equal({CStr(centre.Lat), CStr(centre.Lng)}, {form.TextBox1.Text, form.TextBox2.Text})
+            form.Button1.PerformClick()
+            Assert.Equal(CSng(centre.Lat), Module1.coord_x)
+            Assert.Equal(CSng(centre.Lng), Module1.coord_y)
         End Using
     End Sub
 
